@@ -254,7 +254,7 @@ Partial Class Form1
         Me.ctrl_41_Foto.Name = "ctrl_41_Foto"
         Me.ctrl_41_Foto.Size = New System.Drawing.Size(181, 20)
         Me.ctrl_41_Foto.TabIndex = 12
-        Me.ctrl_41_Foto.Text = "Blidschirmfoto"
+        Me.ctrl_41_Foto.Text = "Bildschirmfoto"
         Me.ctrl_41_Foto.UseVisualStyleBackColor = False
         'ctrl_04_GeschwBerechnen
         Me.ctrl_04_GeschwBerechnen.BackColor = System.Drawing.Color.DarkGray
