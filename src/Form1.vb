@@ -266,6 +266,7 @@ Public Class Form1
         Dim xxBildschirmfoto As New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
         Dim xxGrafikobjekt As Graphics = Graphics.FromImage(xxBildschirmfoto)
         xxGrafikobjekt.CopyFromScreen(0, 0, 0, 0, xxBildschirmfoto.Size)
+        xxGrafikobjekt.Dispose()
         Dim xxVerzeichnis As String
         Dim xxDateiname As String
         xxVerzeichnis = Application.StartupPath
@@ -284,6 +285,7 @@ Public Class Form1
                 Exit For
             End If
         Next
+        xxBildschirmfoto.Dispose()
     End Sub
 
     Private Sub xxSpracheDE(sender As Object, e As EventArgs) Handles ctrl_31_DE.Click
