@@ -235,11 +235,10 @@ Public Class Form1
 
     Private Sub xxVordergrund(sender As Object, e As EventArgs) Handles ctrl_21_Vordergrund.CheckedChanged
         ' Funktion zum ändern vom Vordergrund.
-        Dim aktzustand As Boolean = True
         Select Case ctrl_21_Vordergrund.Checked
             Case False
                 Me.TopMost = False
-            Case aktzustand
+            Case True
                 Me.TopMost = True
         End Select
 
