@@ -151,7 +151,7 @@ Public Class Form1
     ''' </summary>
     Private Sub xxGeschwBerechnen(sender As Object, e As MouseEventArgs) Handles ctrl_04_GeschwBerechnen.MouseUp
         ' Funktion zum berechnen
-        Dim xxA As Double
+        Dim xxKnoten As Double
         Dim xxStrecke As Double
         Select Case xxGeschwBerechnenStatus
             Case "Aus"
@@ -165,12 +165,12 @@ Public Class Form1
                 ctrl_04_GeschwBerechnen.BackColor = Color.DarkGray
                 xxGeschwBerechnenStatus = "Aus"
                 xxStrecke = 300 ' Distanz für die Anzeige der Geschwindigkeit
-                xxA = 0
+                xxKnoten = 0
                 ' Stopping before the first tick gives 300 / 0, which is infinity in Double. That
                 ' fails the range check below and shows the message.
-                xxA = xxStrecke / xxGeschwBerechnenZähler / 0.514444
+                xxKnoten = xxStrecke / xxGeschwBerechnenZähler / 0.514444
                 ' With the range 1 to 99.9 kn, only counts from 6 s to 583 s are accepted.
-                If xxA >= ctrl_05_SchiffKtn.Minimum And xxA <= ctrl_05_SchiffKtn.Maximum Then
+                If xxKnoten >= ctrl_05_SchiffKtn.Minimum And xxKnoten <= ctrl_05_SchiffKtn.Maximum Then
                     ' Setting Value raises ValueChanged, which recalculates all results.
                     ctrl_05_SchiffKtn.Value = xxStrecke / xxGeschwBerechnenZähler / 0.514444
                     If e.Button = MouseButtons.Right Then
@@ -181,13 +181,13 @@ Public Class Form1
                     Select Case xxSpracheStatus
                         Case "DE"
                             MessageBox.Show( _
-                                "Errechnete Geschwindigkeit ist " & Math.Round(xxA, 1).ToString("#0.0") & " Knoten" & vbNewLine & vbNewLine & _
+                                "Errechnete Geschwindigkeit ist " & Math.Round(xxKnoten, 1).ToString("#0.0") & " Knoten" & vbNewLine & vbNewLine & _
                                 "Erlaubtes Minimum: " & ctrl_05_SchiffKtn.Minimum.ToString("#0.0") & " und Maximum: " & ctrl_05_SchiffKtn.Maximum.ToString("#0.0") & vbNewLine & vbNewLine & _
                                 "Strecke für die Berechnung: " & xxStrecke & " Meter" _
                                 )
                         Case "EN"
                             MessageBox.Show( _
-                                "Calculated Speed is " & Math.Round(xxA, 1).ToString("#0.0") & " knots" & vbNewLine & vbNewLine & _
+                                "Calculated Speed is " & Math.Round(xxKnoten, 1).ToString("#0.0") & " knots" & vbNewLine & vbNewLine & _
                                 "Allowed minimum: " & ctrl_05_SchiffKtn.Minimum.ToString("#0.0") & " and maximum: " & ctrl_05_SchiffKtn.Maximum.ToString("#0.0") & vbNewLine & vbNewLine & _
                                 "Distance for calculation: " & xxStrecke & " meters" _
                                 )
@@ -324,15 +324,15 @@ Public Class Form1
     Private Sub xxStoppuhr1000(sender As Object, e As EventArgs) Handles ctrl_51_Stoppuhr1000.Tick
         ' Funktion zum einstellen der Verzögerung zwischen den Takten
         ' 1000/1000 = 1 Sekunde
-        Dim xxA As Double
+        Dim xxKnoten As Double
         Dim xxStrecke As Double
         If xxGeschwBerechnenStatus = "An" Then
             xxGeschwBerechnenZähler = xxGeschwBerechnenZähler + 1
             xxStrecke = 300 ' Distanz für die Anzeige der Geschwindigkeit
-            xxA = 0
-            xxA = xxStrecke / xxGeschwBerechnenZähler / 0.514444
+            xxKnoten = 0
+            xxKnoten = xxStrecke / xxGeschwBerechnenZähler / 0.514444
             ' Green means stopping now would give a speed the speed field accepts.
-            If xxA >= ctrl_05_SchiffKtn.Minimum And xxA <= ctrl_05_SchiffKtn.Maximum Then
+            If xxKnoten >= ctrl_05_SchiffKtn.Minimum And xxKnoten <= ctrl_05_SchiffKtn.Maximum Then
                 ctrl_04_GeschwBerechnen.BackColor = System.Drawing.Color.Green
 
             Else
