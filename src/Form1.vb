@@ -165,14 +165,13 @@ Public Class Form1
                 ctrl_04_GeschwBerechnen.BackColor = Color.DarkGray
                 xxGeschwBerechnenStatus = "Aus"
                 xxStrecke = 300 ' Distanz für die Anzeige der Geschwindigkeit
-                xxKnoten = 0
                 ' Stopping before the first tick gives 300 / 0, which is infinity in Double. That
                 ' fails the range check below and shows the message.
                 xxKnoten = xxStrecke / xxGeschwBerechnenZähler / 0.514444
                 ' With the range 1 to 99.9 kn, only counts from 6 s to 583 s are accepted.
                 If xxKnoten >= ctrl_05_SchiffKtn.Minimum And xxKnoten <= ctrl_05_SchiffKtn.Maximum Then
                     ' Setting Value raises ValueChanged, which recalculates all results.
-                    ctrl_05_SchiffKtn.Value = xxStrecke / xxGeschwBerechnenZähler / 0.514444
+                    ctrl_05_SchiffKtn.Value = xxKnoten
                     If e.Button = MouseButtons.Right Then
                         xxBildschirmfoto2()
                     End If
@@ -329,7 +328,6 @@ Public Class Form1
         If xxGeschwBerechnenStatus = "An" Then
             xxGeschwBerechnenZähler = xxGeschwBerechnenZähler + 1
             xxStrecke = 300 ' Distanz für die Anzeige der Geschwindigkeit
-            xxKnoten = 0
             xxKnoten = xxStrecke / xxGeschwBerechnenZähler / 0.514444
             ' Green means stopping now would give a speed the speed field accepts.
             If xxKnoten >= ctrl_05_SchiffKtn.Minimum And xxKnoten <= ctrl_05_SchiffKtn.Maximum Then
